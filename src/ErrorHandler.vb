@@ -1,6 +1,6 @@
 Module ErrorHandler
 
-    Public ErrorLogFile As String = IO.Path.Combine(Application.StartupPath, "ErrorLog.txt")
+    Public ErrorLogFile As String
 
     ''' <summary>
     ''' Prepares what the program needs for the product: its own error log in the program's folder.

@@ -9,7 +9,7 @@ Public Class FormTests
         Product(4, "Vitamin C", "Nova Health", "Nutrition", "Tablet", "5", "0", 22D, 30D, 120D)}
 
     <Fact>
-    Public Sub FiltersListTheViewAndDivisionsFollowTheCompany()
+    Public Sub StartFillsTheFiltersFromTheViewAndDivisionsFollowTheCompany()
         Dim form = OpenWindow(True, Shop)
 
         Assert.Equal({"All", "Nova Health", "Sun Remedies"}, Items(form.cmbCompany))
@@ -105,6 +105,7 @@ Public Class FormTests
             Assert.Equal(55.5, sheet.GetRow(1).GetCell(11).NumericCellValue)
             Assert.Equal(67.5, sheet.GetRow(2).GetCell(11).NumericCellValue, 6)
         End Using
+        DeleteExports()
     End Sub
 
     <Fact>

@@ -24,19 +24,13 @@ Namespace Infragistics.Win
             End Set
         End Property
 
-        Public Property TextHAlign As HAlign
-            Get
-                Return If(Style.Alignment = DataGridViewContentAlignment.MiddleCenter, HAlign.Center, HAlign.Left)
-            End Get
+        Public WriteOnly Property TextHAlign As HAlign
             Set(value As HAlign)
                 Style.Alignment = If(value = HAlign.Center, DataGridViewContentAlignment.MiddleCenter, DataGridViewContentAlignment.MiddleLeft)
             End Set
         End Property
 
-        Public Property TextHAlignAsString As String
-            Get
-                Return TextHAlign.ToString()
-            End Get
+        Public WriteOnly Property TextHAlignAsString As String
             Set(value As String)
                 TextHAlign = CType([Enum].Parse(GetType(HAlign), value), HAlign)
             End Set
