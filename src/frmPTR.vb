@@ -22,6 +22,7 @@ Public Class frmPTR
         Dim dt As DataTable
         Try
             dt = New DataTable
+            cmbCompany.DataSource = Nothing
             cmbCompany.Items.Clear()
             dt = New DataTable
             ' The UNION adds a single "All" row, and UNION also removes duplicate names. If the
@@ -36,6 +37,7 @@ Public Class frmPTR
             End With
             dt = Nothing
 
+            cmbProdType.DataSource = Nothing
             cmbProdType.Items.Clear()
             dt = conobj.GetDataTable("select distinct category FROM vu_productList_PTR", Nothing)
             With cmbProdType
@@ -45,6 +47,7 @@ Public Class frmPTR
             End With
             dt = Nothing
 
+            cmbGSTrate.DataSource = Nothing
             cmbGSTrate.Items.Clear()
             dt = New DataTable
             dt = conobj.GetDataTable("select distinct GSTRate FROM  vu_productList_PTR", Nothing)
@@ -54,6 +57,7 @@ Public Class frmPTR
                 .SelectedIndex = -1
             End With
             dt = Nothing
+            cmbVatRate.DataSource = Nothing
             cmbVatRate.Items.Clear()
             dt = New DataTable
             dt = conobj.GetDataTable("select distinct VatRate FROM  vu_productList_PTR", Nothing)
