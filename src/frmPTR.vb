@@ -89,9 +89,9 @@ Public Class frmPTR
         Try
             ' Export is refused while any product has an empty GST rate. Load only warns about the
             ' same count.
-            Dim tbl As Object = conobj.GetValueFromTbl("select count(*) FROM  vu_productList_PTR where isnull(GSTRate,'')=''", True, Nothing, 30)
-            If tbl <> 0 Then
-                MsgBox("You have not completed Product master GST rate update process completely. Around " & tbl & " Products GST tax rate were not updated. Please follow the video link which will appear in the screen about 'GST rate bulk update' and try again", vbInformation)
+            Dim missingGstCount As Object = conobj.GetValueFromTbl("select count(*) FROM  vu_productList_PTR where isnull(GSTRate,'')=''", True, Nothing, 30)
+            If missingGstCount <> 0 Then
+                MsgBox("You have not completed Product master GST rate update process completely. Around " & missingGstCount & " Products GST tax rate were not updated. Please follow the video link which will appear in the screen about 'GST rate bulk update' and try again", vbInformation)
                 ' Exit Sub skips the restore at the end of the method, so the status label and
                 ' grid are put back here.
                 Label10.Visible = False
@@ -135,9 +135,9 @@ Public Class frmPTR
         Label10.Refresh()
         Try
 
-            Dim tbl1 As Object = conobj.GetValueFromTbl("select count(*) FROM  vu_productList_PTR where isnull(GSTRate,'')=''", True, Nothing, 30)
-            If tbl1 <> 0 Then
-                MsgBox("You have not completed Product master GST rate update process completely. Around " & tbl1 & " Products GST tax rate were not updated. Please follow the video link which will appear in the screen about 'GST rate bulk update' and try again", vbInformation)
+            Dim missingGstCount As Object = conobj.GetValueFromTbl("select count(*) FROM  vu_productList_PTR where isnull(GSTRate,'')=''", True, Nothing, 30)
+            If missingGstCount <> 0 Then
+                MsgBox("You have not completed Product master GST rate update process completely. Around " & missingGstCount & " Products GST tax rate were not updated. Please follow the video link which will appear in the screen about 'GST rate bulk update' and try again", vbInformation)
             End If
 
             ' These tests must match the item texts added in LoadFilters exactly. Renaming an item
