@@ -21,10 +21,8 @@ Public Class frmPTR
 
         Dim dt As DataTable
         Try
-            dt = New DataTable
             cmbCompany.DataSource = Nothing
             cmbCompany.Items.Clear()
-            dt = New DataTable
             ' The UNION adds a single "All" row, and UNION also removes duplicate names. If the
             ' view is empty, there is no "All" row.
             dt = conobj.GetDataTable("select distinct CompanyName  FROM vu_productList_PTR union select 'All' from vu_productList_PTR ", Nothing)
@@ -49,7 +47,6 @@ Public Class frmPTR
 
             cmbGSTrate.DataSource = Nothing
             cmbGSTrate.Items.Clear()
-            dt = New DataTable
             dt = conobj.GetDataTable("select distinct GSTRate FROM  vu_productList_PTR", Nothing)
             With cmbGSTrate
                 .DataSource = dt
@@ -59,7 +56,6 @@ Public Class frmPTR
             dt = Nothing
             cmbVatRate.DataSource = Nothing
             cmbVatRate.Items.Clear()
-            dt = New DataTable
             dt = conobj.GetDataTable("select distinct VatRate FROM  vu_productList_PTR", Nothing)
             With cmbVatRate
                 .DataSource = dt
@@ -120,7 +116,7 @@ Public Class frmPTR
     End Sub
     
     Private Sub btnLoad_Click(sender As Object, e As EventArgs) Handles btnLoad.Click
-        Dim tbl As DataTable = New DataTable
+        Dim tbl As DataTable
         Dim cond As String = ""
         Dim Company_cond As String = ""
         Dim Category_cond As String = ""
@@ -272,9 +268,8 @@ Public Class frmPTR
     ''' literally named All.
     ''' </summary>
     Private Sub cmbCompany_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbCompany.SelectedIndexChanged
-        Dim dt As New DataTable
+        Dim dt As DataTable
 
-        dt = New DataTable
         dt = conobj.GetDataTable("select distinct DivisionName  FROM  vu_productList_PTR where CompanyName ='" & cmbCompany.Text.Replace("'", "''") & "'", Nothing)
         With cmbDivision
             .DataSource = dt
